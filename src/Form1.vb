@@ -1943,12 +1943,12 @@ QESingulier:
                             If Not (A(K2, K1) = 0) Then
                                 For I = K0 To N
                                     B1(I) = A(J, I)
-                                    XS = B(J)
                                     A(J, I) = A(K2, I)
-                                    B(J) = B(K2)
                                     A(K2, I) = B1(I)
-                                    B(K2) = XS
                                 Next
+                                XS = B(J)
+                                B(J) = B(K2)
+                                B(K2) = XS
                                 GoTo FIN_DR
                             End If
 
@@ -2273,7 +2273,8 @@ FIN_DR:
     ''' </summary>
     Sub CalculOk()
         ' il ya égalité
-        Dim k, kvar, kExp, iBvar, ikVar, kVarB As Byte
+        Dim k As Short
+        Dim kvar, kExp, iBvar, ikVar, kVarB As Byte
 
         iKG = 1
         iMr = 2
@@ -2303,18 +2304,19 @@ FIN_DR:
 
         ' iX(k)=1 marks term k as an unknown. Terms whose IsChoosed is True, meaning their
         ' exponent was given in Form2, keep 0.
+        Array.Clear(iX, 0, iX.Length)
         For kvar = 1 To MaxExp
             If (Amatrix(kvar).IsChoosed = False) Then
                 iX(kvar) = 1
             End If
         Next
 
-        ' Each column whose iX is 0 is removed by moving the later columns one place left, so the
-        ' unknowns' columns end up in term order.
-        For k = 1 To MaxVar
+        ' Each column whose iX is 0 is removed by moving the later columns of all seven rows one
+        ' place left, from the last column back, so the unknowns' columns end up in term order.
+        For k = MaxVar To 1 Step -1
             If (iX(k) = 0) Then
                 For kExp = k To MaxVar
-                    For ikVar = 1 To ReelMax
+                    For ikVar = 1 To 7
                         Asl(ikVar, kExp) = Asl(ikVar, kExp + 1)
                     Next
                 Next
@@ -2460,6 +2462,7 @@ FIN_DR:
             Amatrix(kvar).Ohm = Variables(iVar).Ohm
             Amatrix(kvar).A = Variables(iVar).A
             Amatrix(kvar).V = Variables(iVar).V
+            Amatrix(kvar).IsChoosed = False
         Next
         Bmatrix.Kg = Variables(sFMbr.iVar).Kg
         Bmatrix.M = Variables(sFMbr.iVar).M
