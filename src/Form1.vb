@@ -2587,9 +2587,9 @@ Err:
 
     End Sub
     ''' <summary>
-    ''' Drops characters from the end until the last one is "\" and keeps that backslash, so
-    ''' "C:\app\prog.exe" gives "C:\app\". Mid(s, Length, Length) is the last character, and at most
-    ''' 500 characters are removed.
+    ''' Drops characters from the end until the last one is "\" or "/" and keeps it, so
+    ''' "C:\app\prog.exe" gives "C:\app\" and "/app/prog.exe" gives "/app/". Mid(s, Length, Length) is
+    ''' the last character, and at most 500 characters are removed.
     ''' </summary>
     Function FindJusqDSlash(ByVal sNomDePath As String) As String
         Dim cX As Long
@@ -2598,7 +2598,7 @@ Err:
         sAColler = sNomDePath
         cX = 1
         For iMAx = 1 To 500
-            If Not Mid(sAColler, sAColler.Length, sAColler.Length) = "\" And Not Mid(sAColler, sAColler.Length, sAColler.Length) = "" Then
+            If Not Mid(sAColler, sAColler.Length, sAColler.Length) = "\" And Not Mid(sAColler, sAColler.Length, sAColler.Length) = "/" And Not Mid(sAColler, sAColler.Length, sAColler.Length) = "" Then
                 sAColler = Mid(sAColler, 1, sAColler.Length - 1)
                 cX += 1
             Else
