@@ -738,8 +738,7 @@ Public Class Form1
     End Sub
     ''' <summary>
     ''' Sets the first member and starts a new formula by clearing the dimension flags, the terms
-    ''' and the result labels. Nunit counts the first member's dimensions with a non-zero exponent,
-    ''' except M, which counts only when positive.
+    ''' and the result labels. Nunit counts the first member's dimensions with a non-zero exponent.
     ''' </summary>
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         ' The flags are only ever set while terms are added. They must be cleared here, or the
@@ -769,7 +768,7 @@ Public Class Form1
         If Not (Variables(i).Kg = 0) Then
             Nunit += 1
         End If
-        If (Variables(i).M > 0) Then
+        If Not (Variables(i).M = 0) Then
             Nunit += 1
         End If
         If Not (Variables(i).Ohm = 0) Then

@@ -31,6 +31,11 @@ Public Class SolveTests
         Assert.Equal(1, ClosingBoxes(Sub() f.Button5.PerformClick()))
         Assert.True(f.PicOK.Visible)
         Assert.False(Form2Open())
+        ' P's M exponent is negative; it is one equation like the others.
+        Formula(f, 13, {6, 1}, {15, 1})
+        Assert.Equal(1, ClosingBoxes(Sub() f.Button5.PerformClick()))
+        Assert.True(f.PicNo.Visible)
+        Assert.False(Form2Open())
     End Sub
 
     <Fact>
