@@ -1342,8 +1342,8 @@ Public Class Form1
             If (NoEx = ReelMax) Then
                 kexp = 0
                 For kvar = 1 To ReelMax
-                    ' kexp counts the present dimensions among positions 1..kvar, and unknown kvar
-                    ' is written to column kexp.
+                    ' kexp counts the present dimensions among positions 1..kvar. Unknown kvar is
+                    ' written to column kvar, the column whose solution XRes(kvar) goes to MyI(kvar).
                     Select Case kvar
                         Case 1
                             If bExzst.bKg Then
@@ -1374,52 +1374,53 @@ Public Class Form1
                                 kexp += 1
                             End If
                     End Select
-                    ' iLigne advances only for dimensions present, so rows are packed in the order
-                    ' kg, M, Sec, C, Ohm, A, V. Positions above 7 match no Case and add nothing.
+                    ' iVar runs over the seven dimensions, whatever the number of terms, and
+                    ' iLigne advances only for those present, so rows are packed in the order kg, M,
+                    ' Sec, C, Ohm, A, V.
                     iLigne = 0
-                    For iVar = 1 To MaxExp
+                    For iVar = 1 To 7
                         Select Case iVar
                             Case 1
                                 If bExzst.bKg Then
                                     iLigne += 1
-                                    Asl(iLigne, kexp) = AmatrixA(kvar).Kg
+                                    Asl(iLigne, kvar) = AmatrixA(kvar).Kg
                                 End If
                             Case 2
                                 If bExzst.bM Then
                                     iLigne += 1
-                                    Asl(iLigne, kexp) = AmatrixA(kvar).M
+                                    Asl(iLigne, kvar) = AmatrixA(kvar).M
                                 End If
                             Case 3
                                 If bExzst.bS Then
                                     iLigne += 1
-                                    Asl(iLigne, kexp) = AmatrixA(kvar).Sec
+                                    Asl(iLigne, kvar) = AmatrixA(kvar).Sec
                                 End If
                             Case 4
                                 If bExzst.bC Then
                                     iLigne += 1
-                                    Asl(iLigne, kexp) = AmatrixA(kvar).C
+                                    Asl(iLigne, kvar) = AmatrixA(kvar).C
                                 End If
                             Case 5
                                 If bExzst.bOhm Then
                                     iLigne += 1
-                                    Asl(iLigne, kexp) = AmatrixA(kvar).Ohm
+                                    Asl(iLigne, kvar) = AmatrixA(kvar).Ohm
                                 End If
                             Case 6
                                 If bExzst.bA Then
                                     iLigne += 1
-                                    Asl(iLigne, kexp) = AmatrixA(kvar).A
+                                    Asl(iLigne, kvar) = AmatrixA(kvar).A
                                 End If
                             Case 7
                                 If bExzst.bV Then
                                     iLigne += 1
-                                    Asl(iLigne, kexp) = AmatrixA(kvar).V
+                                    Asl(iLigne, kvar) = AmatrixA(kvar).V
                                 End If
                         End Select
                     Next
                 Next
 
                 iLigne = 0
-                For iVar = 1 To MaxExp
+                For iVar = 1 To 7
                     Select Case iVar
                         Case 1
                             If bExzst.bKg Then

@@ -95,6 +95,18 @@ Public Class SolveTests
     End Sub
 
     <Fact>
+    Public Sub PreCalcul_PutsEachUnknownInItsColumnAndKeepsEveryDimensionRow()
+        Dim f = OpenForm1()
+        Formula(f, 3, {20, 1}, {15, 1})
+        f.Button5.PerformClick()
+        f.eSMber(1).Exp = 0
+        f.eSMber(2).Exp = 0
+        Assert.Equal(2, ClosingBoxes(Sub() f.PreCalcul()))
+        Assert.Equal("Q~{[V*S]}", f.TextBox3.Text)
+        Assert.True(f.PicOK.Visible)
+    End Sub
+
+    <Fact>
     Public Sub Xissa_PivotsOnTheLargestEntryAndExchangesRowsWithAZeroEntry()
         Dim f = Forms.Form1
         Dim a(2, 2) As Double
