@@ -724,7 +724,7 @@ Public Class Form1
 
     ''' <summary>
     ''' Removes term iItm (1-based) by moving later terms down one. The old last slot keeps its copy
-    ''' but lies beyond MaxExp.
+    ''' but lies beyond MaxExp. The dimension flags are set again from the terms that stay.
     ''' </summary>
     Sub SupprimeItm(ByVal iItm As Short)
         Dim Itm As Short
@@ -734,6 +734,18 @@ Public Class Form1
             Next
         End If
         MaxExp -= 1
+        bExzst = New bExst
+        For Itm = 1 To MaxExp
+            With Variables(eSMber(Itm).iVar)
+                bExzst.bKg = bExzst.bKg Or Not (.Kg = 0)
+                bExzst.bM = bExzst.bM Or Not (.M = 0)
+                bExzst.bS = bExzst.bS Or Not (.Sec = 0)
+                bExzst.bC = bExzst.bC Or Not (.C = 0)
+                bExzst.bOhm = bExzst.bOhm Or Not (.Ohm = 0)
+                bExzst.bA = bExzst.bA Or Not (.A = 0)
+                bExzst.bV = bExzst.bV Or Not (.V = 0)
+            End With
+        Next
         Label20.Text = ""
     End Sub
     ''' <summary>
@@ -824,7 +836,7 @@ Public Class Form1
                 MaxExp += 1
                 kVar = ComboBox2.SelectedIndex + 1
                 ' Each dimension the new variable uses turns its flag on. Flags are never turned
-                ' off here, so they are the union over all terms added.
+                ' off here, so they are the union over the terms; SupprimeItm sets them again.
                 If Not (Variables(kVar).Kg = 0) Then
                     bExzst.bKg = True
                 End If

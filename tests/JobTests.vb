@@ -72,6 +72,12 @@ Public Class JobTests
         Assert.Equal(1, f.ListBox1.Items.Count)
         Assert.Equal(1, ClosingBoxes(Sub() f.SupprimeLelelementToolStripMenuItem.PerformClick()))
         Assert.Equal(1, f.MaxExp)
+        ' Deleting the only term with a current takes the current's equation out of the solve.
+        Formula(f, 6, {8, 1}, {20, 1}, {16, 1}, {24, 1})
+        f.ListBox1.SelectedIndex = 3
+        f.SupprimeLelelementToolStripMenuItem.PerformClick()
+        f.Button5.PerformClick()
+        Assert.Equal("F~{[m*V]/[t]}", f.TextBox3.Text)
     End Sub
 
     <Fact>
