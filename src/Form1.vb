@@ -2562,32 +2562,31 @@ FIN_DR:
             Input(60, Variables(i).A)
             Input(60, Variables(i).V)
 
-            ' The unit text lists positive exponents only.
+            ' The unit text lists the non-zero exponents.
             sl = "["
-            If Variables(i).Kg > 0 Then
+            If Not (Variables(i).Kg = 0) Then
                 sl = sl & "KG^" & Variables(i).Kg.ToString
             End If
-            If Variables(i).M > 0 Then
+            If Not (Variables(i).M = 0) Then
                 sl = sl & "M^" & Variables(i).M.ToString
             End If
-            If Variables(i).Sec > 0 Then
+            If Not (Variables(i).Sec = 0) Then
                 sl = sl & "Sec^" & Variables(i).Sec.ToString
             End If
-            If Variables(i).C > 0 Then
+            If Not (Variables(i).C = 0) Then
                 sl = sl & "C°^" & Variables(i).C.ToString
             End If
-            If Variables(i).Ohm > 0 Then
+            If Not (Variables(i).Ohm = 0) Then
                 sl = sl & "Ohm^" & Variables(i).Ohm.ToString
             End If
-            If Variables(i).A > 0 Then
+            If Not (Variables(i).A = 0) Then
                 sl = sl & "A^" & Variables(i).A.ToString
             End If
-            If Variables(i).V > 0 Then
+            If Not (Variables(i).V = 0) Then
                 sl = sl & "Vlt^" & Variables(i).V.ToString
             End If
-            ' MaxVar moves to i only when some exponent is positive. A last record whose exponents
-            ' are all zero or negative is not listed, while such a record followed by a listed one
-            ' is.
+            ' MaxVar moves to i only when some exponent is not zero. A last record whose exponents
+            ' are all zero is not listed, while such a record followed by a listed one is.
             If Not (sl = "[") Then
                 sl = sl & "]"
                 Variables(i).Unity = sl
@@ -2625,11 +2624,11 @@ Arret:
     End Function
 
     ''' <summary>
-    ''' Same record format read from RUNTIME.TMP, but with no error handler, so a missing or
-    ''' malformed file raises an error to the caller.
+    ''' Same record format read from RUNTIME.TMP. As in AJOUTVARFILE, an error jumps to Err, which
+    ''' closes the file and keeps what was read so far.
     ''' </summary>
     Sub AJOUTVARFILERT()
-
+        On Error GoTo Err
         Dim i As Short
         Dim sl As String
 
@@ -2651,25 +2650,25 @@ Arret:
             Input(80, Variables(i).V)
 
             sl = "["
-            If Variables(i).Kg > 0 Then
+            If Not (Variables(i).Kg = 0) Then
                 sl = sl & "KG^" & Variables(i).Kg.ToString
             End If
-            If Variables(i).M > 0 Then
+            If Not (Variables(i).M = 0) Then
                 sl = sl & "M^" & Variables(i).M.ToString
             End If
-            If Variables(i).Sec > 0 Then
+            If Not (Variables(i).Sec = 0) Then
                 sl = sl & "Sec^" & Variables(i).Sec.ToString
             End If
-            If Variables(i).C > 0 Then
+            If Not (Variables(i).C = 0) Then
                 sl = sl & "C°^" & Variables(i).C.ToString
             End If
-            If Variables(i).Ohm > 0 Then
+            If Not (Variables(i).Ohm = 0) Then
                 sl = sl & "Ohm^" & Variables(i).Ohm.ToString
             End If
-            If Variables(i).A > 0 Then
+            If Not (Variables(i).A = 0) Then
                 sl = sl & "A^" & Variables(i).A.ToString
             End If
-            If Variables(i).V > 0 Then
+            If Not (Variables(i).V = 0) Then
                 sl = sl & "Vlt^" & Variables(i).V.ToString
             End If
             If Not (sl = "[") Then
@@ -2678,6 +2677,7 @@ Arret:
                 MaxVar = i
             End If
         End While
+Err:
         FileClose(80)
 
     End Sub

@@ -20,7 +20,7 @@ Public Class NewVar
         If (Form1.MaxVar > iMaxVar) Then
             Form1.FillVarRT()
         Else
-            MsgBox("لا يضاف المتحوّل إلا إذا كان له أسّ موجب واحد على الأقل")
+            MsgBox("لا يضاف المتحوّل إلا إذا كان له أسّ غير معدوم واحد على الأقل")
         End If
     End Sub
 End Class
