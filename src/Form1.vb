@@ -577,7 +577,7 @@ Public Class Form1
         For kVar = 1 To MaxVar
             ComboBox1.Items.Add(Variables(kVar).SmalleName & " : " & Variables(kVar).Name)
             ComboBox2.Items.Add(Variables(kVar).SmalleName & " : " & Variables(kVar).Name)
-            Variables(kVar).nBrUnit = (Variables(kVar).Kg + Variables(kVar).M + Variables(kVar).Kg + Variables(kVar).Sec + Variables(kVar).C + Variables(kVar).Ohm + Variables(kVar).V)
+            Variables(kVar).nBrUnit = (Variables(kVar).Kg + Variables(kVar).M + Variables(kVar).A + Variables(kVar).Sec + Variables(kVar).C + Variables(kVar).Ohm + Variables(kVar).V)
 
         Next
 
@@ -593,7 +593,7 @@ Public Class Form1
         kVar = MaxVar
         ComboBox1.Items.Add(Variables(kVar).SmalleName & " : " & Variables(kVar).Name)
         ComboBox2.Items.Add(Variables(kVar).SmalleName & " : " & Variables(kVar).Name)
-        Variables(kVar).nBrUnit = (Variables(kVar).Kg + Variables(kVar).M + Variables(kVar).Kg + Variables(kVar).Sec + Variables(kVar).C + Variables(kVar).Ohm + Variables(kVar).V)
+        Variables(kVar).nBrUnit = (Variables(kVar).Kg + Variables(kVar).M + Variables(kVar).A + Variables(kVar).Sec + Variables(kVar).C + Variables(kVar).Ohm + Variables(kVar).V)
 
         NewVar.Close()
 
@@ -1840,8 +1840,8 @@ Public Class Form1
     End Function
     ''' <summary>
     ''' Elimination on an augmented matrix whose right-hand side sits in column N+1, and M is the
-    ''' last column swapped. A pivot with absolute value at most EPS, a final A(N,N) included, jumps
-    ''' to QESingulier. Xd has slots 0 to 10.
+    ''' last column swapped and reduced. A pivot with absolute value at most EPS, a final A(N,N)
+    ''' included, jumps to QESingulier. Xd has slots 0 to 10.
     ''' </summary>
     Function GauSSysLin(ByVal A(,) As Double, ByVal N As Integer, ByVal M As Integer, ByVal EPS As Double) As Double()
 
@@ -1858,7 +1858,7 @@ Public Class Form1
             For x = I + 1 To N
                 If Math.Abs(A(J, I)) < Math.Abs(A(x, I)) Then J = x
             Next x
-            If J <= I Then
+            If J > I Then
                 For k1 = I To M
                     DUMMY = A(I, k1)
                     A(I, k1) = A(J, k1)
@@ -1867,10 +1867,11 @@ Public Class Form1
             End If
             If Math.Abs(A(I, I)) > EPS Then
 
-                J = I + 1
-                k = A(I, J) / A(I, I)
                 For x = I + 1 To N
-                    A(x, J) = A(x, J) - A(x, I) * k
+                    k = A(x, I) / A(I, I)
+                    For J = I To M
+                        A(x, J) = A(x, J) - A(I, J) * k
+                    Next J
                 Next x
             Else
                 GoTo QESingulier
@@ -1883,6 +1884,7 @@ Public Class Form1
             For I = N To 1 Step -1
 
                 A(I, k1) = A(I, k1) / A(I, I)
+                Xd(I) = A(I, k1)
                 For J = 1 To I - 1
                     A(J, k1) = A(J, k1) - A(J, I) * A(I, k1)
                     Xd(J) = A(J, k1)
