@@ -1038,7 +1038,7 @@ Public Class Form1
         PicOK.Visible = False
         PicNo.Visible = False
 
-        Dim kval, iv, ivar As Short
+        Dim kval, ivar As Short
         ivar = sFMbr.iVar
         PremierMembre.Kg = Variables(ivar).Kg
         PremierMembre.M = Variables(ivar).M
@@ -1163,7 +1163,7 @@ Public Class Form1
         PicOK.Visible = False
         PicNo.Visible = False
 
-        Dim kval, iv, ivar As Short
+        Dim kval, ivar As Short
         ivar = sFMbr.iVar
         PremierMembre.Kg = Variables(ivar).Kg
         PremierMembre.M = Variables(ivar).M
@@ -2443,8 +2443,7 @@ FIN_DR:
         ' ByVal. Afterwards they hold the reduced triangular system, not the original equations.
         XResSl = Xissa(Asl, Bsl, ReelMax)
         XRes = XResSl
-        Dim nUm, iBvar1 As Short
-        iBvar1 = 0
+        Dim nUm As Short
         nUm = 0
         ' Solutions come back in column order, so the nth term with iX=1 receives XRes(n). This
         ' relies on the column packing above keeping term order.
@@ -2465,7 +2464,7 @@ FIN_DR:
     ''' dimensions, Form2 asks for Manque of the exponents to be given.
     ''' </summary>
     Sub Calcul1()
-        Dim kvar, kexp, iVar As Short
+        Dim kvar, iVar As Short
 
         For kvar = 1 To MaxExp
             iVar = eSMber(kvar).iVar
@@ -2605,15 +2604,12 @@ Err:
     ''' the last character, and at most 500 characters are removed.
     ''' </summary>
     Function FindJusqDSlash(ByVal sNomDePath As String) As String
-        Dim cX As Long
         Dim sAColler As String
         Dim iMAx As Long
         sAColler = sNomDePath
-        cX = 1
         For iMAx = 1 To 500
             If Not Mid(sAColler, sAColler.Length, sAColler.Length) = "\" And Not Mid(sAColler, sAColler.Length, sAColler.Length) = "/" And Not Mid(sAColler, sAColler.Length, sAColler.Length) = "" Then
                 sAColler = Mid(sAColler, 1, sAColler.Length - 1)
-                cX += 1
             Else
                 GoTo Arret
             End If
