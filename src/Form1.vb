@@ -659,7 +659,7 @@ Public Class Form1
                 End If
             Next
         End If
-        If (Not (Expression = "1]/[")) Or (Not (Expression = "1]/[")) Then
+        If Not (Expression = "1]/[") Then
             TextBox3.Text = TextBox3.Text & Expression & "]}"
         End If
     End Sub
@@ -2215,7 +2215,6 @@ FIN_DR:
         FileOpen(20, "2.txt", OpenMode.Output)
 
         Dim sLine As String
-        sLine = "_________________ASL1_________________"
         sLine = "_________________ASL_________________"
         PrintLine(20, sLine)
         For iBvar = 1 To ReelMax
