@@ -918,7 +918,7 @@ Public Class Form1
     End Sub
     ''' <summary>
     ''' Counts the present dimensions into ReelMax, copies the term dimensions into Amatrix, logs
-    ''' them to the console and calls Calul. Log rows follow positions 1..ReelMax of the fixed
+    ''' them to the console and calls Calcul. Log rows follow positions 1..ReelMax of the fixed
     ''' kg-to-V order, not the present dimensions.
     ''' </summary>
     Sub PrepareMatrice()
@@ -990,7 +990,7 @@ Public Class Form1
         Bmatrix.Ohm = Variables(oneval).Ohm
         Bmatrix.A = Variables(oneval).A
         Bmatrix.V = Variables(oneval).V
-        Calul()
+        Calcul()
         sVal = "  bKG" + Bmatrix.Kg.ToString
         Console.WriteLine(sVal)
         sVal = "  bM" + Bmatrix.M.ToString
@@ -1024,7 +1024,7 @@ Public Class Form1
             "              Pour cette exemple vous devez donner l'exponentielle pour (" + Str(Matrice.Manque) + ") des variables du deuxième membre"
             Form2.Show()
         Else
-            Calul()
+            Calcul()
         End If
 
     End Sub
@@ -2026,7 +2026,7 @@ FIN_DR:
     ''' Form2, otherwise it continues with SuivreCalcul. Finally it dumps the reduced system to
     ''' 2.txt in the current working directory.
     ''' </summary>
-    Sub Calul()
+    Sub Calcul()
         Dim kVar, kVarB As Short
         Dim iBvar As Short
         kVarB = sFMbr.iVar
