@@ -23,7 +23,7 @@ Public Class Form1
     ''' Number of equations in the current system, one per base dimension present, from 0 to 7.
     ''' </summary>
     Public ReelMax As Byte
-    Public bExzst As bExst ' existence of kg/sec/m/c/.....
+    Public bExist As bExst ' existence of kg/sec/m/c/.....
     Public PremierMembre As Somm  ' kg  ,sec.m.c
     Public DeuxiemeMembre As Somm ' Number of Kg in SecondMember Kg=2 so in my Matrix primary value=2
 
@@ -734,16 +734,16 @@ Public Class Form1
             Next
         End If
         MaxExp -= 1
-        bExzst = New bExst
+        bExist = New bExst
         For Itm = 1 To MaxExp
             With Variables(eSMber(Itm).iVar)
-                bExzst.bKg = bExzst.bKg Or Not (.Kg = 0)
-                bExzst.bM = bExzst.bM Or Not (.M = 0)
-                bExzst.bS = bExzst.bS Or Not (.Sec = 0)
-                bExzst.bC = bExzst.bC Or Not (.C = 0)
-                bExzst.bOhm = bExzst.bOhm Or Not (.Ohm = 0)
-                bExzst.bA = bExzst.bA Or Not (.A = 0)
-                bExzst.bV = bExzst.bV Or Not (.V = 0)
+                bExist.bKg = bExist.bKg Or Not (.Kg = 0)
+                bExist.bM = bExist.bM Or Not (.M = 0)
+                bExist.bS = bExist.bS Or Not (.Sec = 0)
+                bExist.bC = bExist.bC Or Not (.C = 0)
+                bExist.bOhm = bExist.bOhm Or Not (.Ohm = 0)
+                bExist.bA = bExist.bA Or Not (.A = 0)
+                bExist.bV = bExist.bV Or Not (.V = 0)
             End With
         Next
         Label20.Text = ""
@@ -755,13 +755,13 @@ Public Class Form1
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         ' The flags are only ever set while terms are added. They must be cleared here, or the
         ' dimensions of an earlier formula would add equations.
-        bExzst.bKg = False
-        bExzst.bM = False
-        bExzst.bS = False
-        bExzst.bC = False
-        bExzst.bOhm = False
-        bExzst.bA = False
-        bExzst.bV = False
+        bExist.bKg = False
+        bExist.bM = False
+        bExist.bS = False
+        bExist.bC = False
+        bExist.bOhm = False
+        bExist.bA = False
+        bExist.bV = False
         ' Combo item n shows Variables(n+1), because FillVar adds entries from 1 in order. With
         ' nothing selected this reads Variables(0).
         sFMbr.iVar = ComboBox1.SelectedIndex + 1
@@ -838,25 +838,25 @@ Public Class Form1
                 ' Each dimension the new variable uses turns its flag on. Flags are never turned
                 ' off here, so they are the union over the terms; SupprimeItm sets them again.
                 If Not (Variables(kVar).Kg = 0) Then
-                    bExzst.bKg = True
+                    bExist.bKg = True
                 End If
                 If Not (Variables(kVar).M = 0) Then
-                    bExzst.bM = True
+                    bExist.bM = True
                 End If
                 If Not (Variables(kVar).Sec = 0) Then
-                    bExzst.bS = True
+                    bExist.bS = True
                 End If
                 If Not (Variables(kVar).C = 0) Then
-                    bExzst.bC = True
+                    bExist.bC = True
                 End If
                 If Not (Variables(kVar).Ohm = 0) Then
-                    bExzst.bOhm = True
+                    bExist.bOhm = True
                 End If
                 If Not (Variables(kVar).A = 0) Then
-                    bExzst.bA = True
+                    bExist.bA = True
                 End If
                 If Not (Variables(kVar).V = 0) Then
-                    bExzst.bV = True
+                    bExist.bV = True
                 End If
                 eSMber(MaxExp).iVar = ComboBox2.SelectedIndex + 1
                 If Not (TextBox1.Text = "") Then
@@ -925,25 +925,25 @@ Public Class Form1
         Dim k, kvar, exp, oneval As Short
         Dim sVal As String
         ReelMax = 0
-        If (bExzst.bKg) Then
+        If (bExist.bKg) Then
             ReelMax += 1
         End If
-        If (bExzst.bM) Then
+        If (bExist.bM) Then
             ReelMax += 1
         End If
-        If (bExzst.bS) Then
+        If (bExist.bS) Then
             ReelMax += 1
         End If
-        If (bExzst.bC) Then
+        If (bExist.bC) Then
             ReelMax += 1
         End If
-        If (bExzst.bOhm) Then
+        If (bExist.bOhm) Then
             ReelMax += 1
         End If
-        If (bExzst.bA) Then
+        If (bExist.bA) Then
             ReelMax += 1
         End If
-        If (bExzst.bV) Then
+        If (bExist.bV) Then
             ReelMax += 1
         End If
         MsgBox("ReelMax=" & ReelMax.ToString)
@@ -1059,25 +1059,25 @@ Public Class Form1
             ivar = eSMber(kval).iVar
             ' A dimension whose flag is off stays 0 on the second side. So a dimension that only
             ' the first member has always shows as a mismatch.
-            If bExzst.bKg Then
+            If bExist.bKg Then
                 DeuxiemeMembre.Kg += Variables(ivar).Kg * eSMber(kval).Exp
             End If
-            If (bExzst.bM = True) Then
+            If (bExist.bM = True) Then
                 DeuxiemeMembre.M += Variables(ivar).M * eSMber(kval).Exp
             End If
-            If (bExzst.bS) Then
+            If (bExist.bS) Then
                 DeuxiemeMembre.Sec += Variables(ivar).Sec * eSMber(kval).Exp
             End If
-            If (bExzst.bC) Then
+            If (bExist.bC) Then
                 DeuxiemeMembre.C += Variables(ivar).C * eSMber(kval).Exp
             End If
-            If (bExzst.bA) Then
+            If (bExist.bA) Then
                 DeuxiemeMembre.A += Variables(ivar).A * eSMber(kval).Exp
             End If
-            If (bExzst.bOhm) Then
+            If (bExist.bOhm) Then
                 DeuxiemeMembre.Ohm += Variables(ivar).Ohm * eSMber(kval).Exp
             End If
-            If (bExzst.bV) Then
+            If (bExist.bV) Then
                 DeuxiemeMembre.V += Variables(ivar).V * eSMber(kval).Exp
             End If
 
@@ -1266,31 +1266,31 @@ Public Class Form1
         For kvar = 1 To MaxExp
             Select Case kvar
                 Case 1
-                    If bExzst.bKg Then
+                    If bExist.bKg Then
                         kexp += 1
                     End If
                 Case 2
-                    If bExzst.bM Then
+                    If bExist.bM Then
                         kexp += 1
                     End If
                 Case 3
-                    If bExzst.bS Then
+                    If bExist.bS Then
                         kexp += 1
                     End If
                 Case 4
-                    If bExzst.bC Then
+                    If bExist.bC Then
                         kexp += 1
                     End If
                 Case 5
-                    If bExzst.bOhm Then
+                    If bExist.bOhm Then
                         kexp += 1
                     End If
                 Case 6
-                    If bExzst.bA Then
+                    If bExist.bA Then
                         kexp += 1
                     End If
                 Case 7
-                    If bExzst.bV Then
+                    If bExist.bV Then
                         kexp += 1
                     End If
             End Select
@@ -1316,31 +1316,31 @@ Public Class Form1
             For kvar = 1 To MaxExp
                 Select Case kvar
                     Case 1
-                        If bExzst.bKg Then
+                        If bExist.bKg Then
                             kexp += 1
                         End If
                     Case 2
-                        If bExzst.bM Then
+                        If bExist.bM Then
                             kexp += 1
                         End If
                     Case 3
-                        If bExzst.bS Then
+                        If bExist.bS Then
                             kexp += 1
                         End If
                     Case 4
-                        If bExzst.bC Then
+                        If bExist.bC Then
                             kexp += 1
                         End If
                     Case 5
-                        If bExzst.bOhm Then
+                        If bExist.bOhm Then
                             kexp += 1
                         End If
                     Case 6
-                        If bExzst.bA Then
+                        If bExist.bA Then
                             kexp += 1
                         End If
                     Case 7
-                        If bExzst.bV Then
+                        If bExist.bV Then
                             kexp += 1
                         End If
                 End Select
@@ -1358,31 +1358,31 @@ Public Class Form1
                     ' written to column kvar, the column whose solution XRes(kvar) goes to MyI(kvar).
                     Select Case kvar
                         Case 1
-                            If bExzst.bKg Then
+                            If bExist.bKg Then
                                 kexp += 1
                             End If
                         Case 2
-                            If bExzst.bM Then
+                            If bExist.bM Then
                                 kexp += 1
                             End If
                         Case 3
-                            If bExzst.bS Then
+                            If bExist.bS Then
                                 kexp += 1
                             End If
                         Case 4
-                            If bExzst.bC Then
+                            If bExist.bC Then
                                 kexp += 1
                             End If
                         Case 5
-                            If bExzst.bOhm Then
+                            If bExist.bOhm Then
                                 kexp += 1
                             End If
                         Case 6
-                            If bExzst.bA Then
+                            If bExist.bA Then
                                 kexp += 1
                             End If
                         Case 7
-                            If bExzst.bV Then
+                            If bExist.bV Then
                                 kexp += 1
                             End If
                     End Select
@@ -1393,37 +1393,37 @@ Public Class Form1
                     For iVar = 1 To 7
                         Select Case iVar
                             Case 1
-                                If bExzst.bKg Then
+                                If bExist.bKg Then
                                     iLigne += 1
                                     Asl(iLigne, kvar) = AmatrixA(kvar).Kg
                                 End If
                             Case 2
-                                If bExzst.bM Then
+                                If bExist.bM Then
                                     iLigne += 1
                                     Asl(iLigne, kvar) = AmatrixA(kvar).M
                                 End If
                             Case 3
-                                If bExzst.bS Then
+                                If bExist.bS Then
                                     iLigne += 1
                                     Asl(iLigne, kvar) = AmatrixA(kvar).Sec
                                 End If
                             Case 4
-                                If bExzst.bC Then
+                                If bExist.bC Then
                                     iLigne += 1
                                     Asl(iLigne, kvar) = AmatrixA(kvar).C
                                 End If
                             Case 5
-                                If bExzst.bOhm Then
+                                If bExist.bOhm Then
                                     iLigne += 1
                                     Asl(iLigne, kvar) = AmatrixA(kvar).Ohm
                                 End If
                             Case 6
-                                If bExzst.bA Then
+                                If bExist.bA Then
                                     iLigne += 1
                                     Asl(iLigne, kvar) = AmatrixA(kvar).A
                                 End If
                             Case 7
-                                If bExzst.bV Then
+                                If bExist.bV Then
                                     iLigne += 1
                                     Asl(iLigne, kvar) = AmatrixA(kvar).V
                                 End If
@@ -1435,37 +1435,37 @@ Public Class Form1
                 For iVar = 1 To 7
                     Select Case iVar
                         Case 1
-                            If bExzst.bKg Then
+                            If bExist.bKg Then
                                 iLigne += 1
                                 Bsl(iLigne) = Bmatrix.Kg
                             End If
                         Case 2
-                            If bExzst.bM Then
+                            If bExist.bM Then
                                 iLigne += 1
                                 Bsl(iLigne) = Bmatrix.M
                             End If
                         Case 3
-                            If bExzst.bS Then
+                            If bExist.bS Then
                                 iLigne += 1
                                 Bsl(iLigne) = Bmatrix.Sec
                             End If
                         Case 4
-                            If bExzst.bC Then
+                            If bExist.bC Then
                                 iLigne += 1
                                 Bsl(iLigne) = Bmatrix.C
                             End If
                         Case 5
-                            If bExzst.bOhm Then
+                            If bExist.bOhm Then
                                 iLigne += 1
                                 Bsl(iLigne) = Bmatrix.Ohm
                             End If
                         Case 6
-                            If bExzst.bA Then
+                            If bExist.bA Then
                                 iLigne += 1
                                 Bsl(iLigne) = Bmatrix.A
                             End If
                         Case 7
-                            If bExzst.bV Then
+                            If bExist.bV Then
                                 iLigne += 1
                                 Bsl(iLigne) = Bmatrix.V
                             End If
@@ -2087,7 +2087,7 @@ FIN_DR:
         ' stay packed from row 1. These checks must stay in this order, because each one uses the
         ' indices already lowered by the checks before it. Example: with kg and C absent, M ends
         ' on row 1, Sec on 2, Ohm on 3, A on 4, V on 5, and ReelMax is 5.
-        If Not bExzst.bKg Then
+        If Not bExist.bKg Then
             For kVarB = iKG To MaxVar
                 ' Only columns 1 to 7 are carried when a row moves, so at most seven second-member
                 ' terms keep their coefficients.
@@ -2109,7 +2109,7 @@ FIN_DR:
         End If
 
 
-        If Not bExzst.bM Then
+        If Not bExist.bM Then
             For kVarB = iMr To MaxVar
                 For iBvar = 1 To 7
                     Asl(kVarB, iBvar) = Asl(kVarB + 1, iBvar)
@@ -2126,7 +2126,7 @@ FIN_DR:
             ReelMax -= 1
         End If
 
-        If Not bExzst.bS Then
+        If Not bExist.bS Then
             For kVarB = iSEC To MaxVar
                 For iBvar = 1 To 7
                     Asl(kVarB, iBvar) = Asl(kVarB + 1, iBvar)
@@ -2141,7 +2141,7 @@ FIN_DR:
             iA -= 1
             iV -= 1
         End If
-        If Not bExzst.bC Then
+        If Not bExist.bC Then
             For kVarB = iC To MaxVar
                 For iBvar = 1 To 7
                     Asl(kVarB, iBvar) = Asl(kVarB + 1, iBvar)
@@ -2155,7 +2155,7 @@ FIN_DR:
             iV -= 1
         End If
 
-        If Not bExzst.bOhm Then
+        If Not bExist.bOhm Then
             For kVarB = iOhm To MaxVar
                 For iBvar = 1 To 7
                     Asl(kVarB, iBvar) = Asl(kVarB + 1, iBvar)
@@ -2168,7 +2168,7 @@ FIN_DR:
             iV -= 1
         End If
 
-        If Not bExzst.bA Then
+        If Not bExist.bA Then
             For kVarB = iA To MaxVar
                 For iBvar = 1 To 7
                     Asl(kVarB, iBvar) = Asl(kVarB + 1, iBvar)
@@ -2180,7 +2180,7 @@ FIN_DR:
             iV -= 1
         End If
 
-        If Not bExzst.bV Then
+        If Not bExist.bV Then
             For kVarB = iV To MaxVar
                 For iBvar = 1 To 7
                     Asl(kVarB, iBvar) = Asl(kVarB + 1, iBvar)
@@ -2338,7 +2338,7 @@ FIN_DR:
 
         ReelMax = iV
 
-        If Not bExzst.bKg Then
+        If Not bExist.bKg Then
             For kVarB = iKG To MaxVar
                 For iBvar = 1 To 7
                     Asl(kVarB, iBvar) = Asl(kVarB + 1, iBvar)
@@ -2356,7 +2356,7 @@ FIN_DR:
         End If
 
 
-        If Not bExzst.bM Then
+        If Not bExist.bM Then
             For kVarB = iMr To MaxVar
                 For iBvar = 1 To 7
                     Asl(kVarB, iBvar) = Asl(kVarB + 1, iBvar)
@@ -2373,7 +2373,7 @@ FIN_DR:
             ReelMax -= 1
         End If
 
-        If Not bExzst.bS Then
+        If Not bExist.bS Then
             For kVarB = iSEC To MaxVar
                 For iBvar = 1 To 7
                     Asl(kVarB, iBvar) = Asl(kVarB + 1, iBvar)
@@ -2389,7 +2389,7 @@ FIN_DR:
             iV -= 1
         End If
 
-        If Not bExzst.bC Then
+        If Not bExist.bC Then
             For kVarB = iC To MaxVar
                 For iBvar = 1 To 7
                     Asl(kVarB, iBvar) = Asl(kVarB + 1, iBvar)
@@ -2403,7 +2403,7 @@ FIN_DR:
             iV -= 1
         End If
 
-        If Not bExzst.bOhm Then
+        If Not bExist.bOhm Then
             For kVarB = iOhm To MaxVar
                 For iBvar = 1 To 7
                     Asl(kVarB, iBvar) = Asl(kVarB + 1, iBvar)
@@ -2416,7 +2416,7 @@ FIN_DR:
             iV -= 1
         End If
 
-        If Not bExzst.bA Then
+        If Not bExist.bA Then
             For kVarB = iA To MaxVar
                 For iBvar = 1 To 7
                     Asl(kVarB, iBvar) = Asl(kVarB + 1, iBvar)
@@ -2428,7 +2428,7 @@ FIN_DR:
             iV -= 1
         End If
 
-        If Not bExzst.bV Then
+        If Not bExist.bV Then
             For kVarB = iV To MaxVar
                 For iBvar = 1 To 7
                     Asl(kVarB, iBvar) = Asl(kVarB + 1, iBvar)
@@ -2484,28 +2484,28 @@ FIN_DR:
         Bmatrix.A = Variables(sFMbr.iVar).A
         Bmatrix.V = Variables(sFMbr.iVar).V
 
-        ' ReelMax is counted again here from bExzst, so it matches the terms added since the last
+        ' ReelMax is counted again here from bExist, so it matches the terms added since the last
         ' solve.
         ReelMax = 0
-        If (bExzst.bKg = True) Then
+        If (bExist.bKg = True) Then
             ReelMax += 1
         End If
-        If (bExzst.bM = True) Then
+        If (bExist.bM = True) Then
             ReelMax += 1
         End If
-        If (bExzst.bS = True) Then
+        If (bExist.bS = True) Then
             ReelMax += 1
         End If
-        If (bExzst.bC = True) Then
+        If (bExist.bC = True) Then
             ReelMax += 1
         End If
-        If (bExzst.bOhm = True) Then
+        If (bExist.bOhm = True) Then
             ReelMax += 1
         End If
-        If (bExzst.bA = True) Then
+        If (bExist.bA = True) Then
             ReelMax += 1
         End If
-        If (bExzst.bV = True) Then
+        If (bExist.bV = True) Then
             ReelMax += 1
         End If
         If (Nunit > MaxExp) Then

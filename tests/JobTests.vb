@@ -38,7 +38,7 @@ Public Class JobTests
         Assert.Equal("V : السرعة : [M.S^-1]", f.Label19.Text)
         Assert.Equal(0, f.MaxExp)
         Assert.Equal(0, f.ListBox1.Items.Count)
-        Assert.False(f.bExzst.bKg)
+        Assert.False(f.bExist.bKg)
     End Sub
 
     <Fact>
