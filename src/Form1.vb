@@ -1156,7 +1156,7 @@ Public Class Form1
 
     End Sub
     ''' <summary>
-    ''' Variant for kg, M and Sec only. Err counts matches here, and success means the matches equal
+    ''' Variant for kg, M and Sec only. nMatch counts matches, and success means the matches equal
     ''' ReelMax.
     ''' </summary>
     Sub VerificationA()
@@ -1186,27 +1186,27 @@ Public Class Form1
         Label11.Text = DeuxiemeMembre.Kg.ToString
         Label12.Text = DeuxiemeMembre.M.ToString
         Label13.Text = DeuxiemeMembre.Sec.ToString
-        Dim Err As Short = 0
+        Dim nMatch As Short = 0
 
         If PremierMembre.Kg = DeuxiemeMembre.Kg Then
             Label16.Image = PicOK.Image
-            Err += 1
+            nMatch += 1
         Else
             Label16.Image = PicNo.Image
         End If
         If PremierMembre.M = DeuxiemeMembre.M Then
             Label15.Image = PicOK.Image
-            Err += 1
+            nMatch += 1
         Else
             Label15.Image = PicNo.Image
         End If
         If PremierMembre.Sec = DeuxiemeMembre.Sec Then
             Label14.Image = PicOK.Image
-            Err += 1
+            nMatch += 1
         Else
             Label14.Image = PicNo.Image
         End If
-        If (Err = ReelMax) Then
+        If (nMatch = ReelMax) Then
             PicOK.Visible = True
         Else
             PicNo.Visible = True
