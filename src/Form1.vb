@@ -922,7 +922,7 @@ Public Class Form1
     ''' kg-to-V order, not the present dimensions.
     ''' </summary>
     Sub PrepareMatrice()
-        Dim k, kvar, exp, oneval As Short
+        Dim k, kvar, exp As Short
         Dim sVal As String
         ReelMax = 0
         If (bExist.bKg) Then
@@ -948,7 +948,6 @@ Public Class Form1
         End If
         MsgBox("ReelMax=" & ReelMax.ToString)
 
-        oneval = sFMbr.iVar
         For k = 1 To MaxExp
             kvar = eSMber(k).iVar
             Amatrix(k).Kg = Variables(kvar).Kg
@@ -983,13 +982,13 @@ Public Class Form1
             Console.WriteLine(sVal)
         Next
 
-        Bmatrix.Kg = Variables(oneval).Kg
-        Bmatrix.M = Variables(oneval).M
-        Bmatrix.Sec = Variables(oneval).Sec
-        Bmatrix.C = Variables(oneval).C
-        Bmatrix.Ohm = Variables(oneval).Ohm
-        Bmatrix.A = Variables(oneval).A
-        Bmatrix.V = Variables(oneval).V
+        Bmatrix.Kg = Variables(sFMbr.iVar).Kg
+        Bmatrix.M = Variables(sFMbr.iVar).M
+        Bmatrix.Sec = Variables(sFMbr.iVar).Sec
+        Bmatrix.C = Variables(sFMbr.iVar).C
+        Bmatrix.Ohm = Variables(sFMbr.iVar).Ohm
+        Bmatrix.A = Variables(sFMbr.iVar).A
+        Bmatrix.V = Variables(sFMbr.iVar).V
         Calcul()
         sVal = "  bKG" + Bmatrix.Kg.ToString
         Console.WriteLine(sVal)
